@@ -12,8 +12,9 @@ Friend Module StubDevice
 
     ''' <summary>The scanners' folders in name order; none where there is no device.</summary>
     Function Scanners() As String()
-        If Folder() Is Nothing Then Return {}
-        Return IO.Directory.GetDirectories(Folder()).OrderBy(Function(d) d, StringComparer.Ordinal).ToArray()
+        Dim dir = Folder()
+        If dir Is Nothing Then Return {}
+        Return IO.Directory.GetDirectories(dir).OrderBy(Function(d) d, StringComparer.Ordinal).ToArray()
     End Function
 
     ''' <summary>The pages of a scanner's folder in name order.</summary>

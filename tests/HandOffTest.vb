@@ -52,7 +52,7 @@ Public Class HandOffTest
         start.EnvironmentVariables("STUB_SCANNER_DIR") = device
         Using p = Process.Start(start)
             If Not p.WaitForExit(60000) Then p.Kill()
-            Assert.True(p.HasExited AndAlso p.ExitCode = 0, "BriroVel.exe job42 did not end by itself")
+            Assert.True(p.HasExited AndAlso p.ExitCode = 0, "BriroVel.exe job42 did not end by itself with exit code 0")
         End Using
         Return File.ReadAllLines(Path.Combine(app, "job42.txt"))
     End Function
