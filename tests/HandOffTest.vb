@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Text.RegularExpressions
 Imports Xunit
 
 ' Job 6: `BriroVel.exe job42` scans through the stored interface and writes job42.txt; on its way
@@ -11,7 +10,8 @@ Public Class HandOffTest
         Dim root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Dim app = Path.Combine(root, "app")
         Dim home = Path.Combine(root, "home")
-        Dim scanner = Path.Combine(root, "device", "Testscanner")
+        Dim device = Path.Combine(root, "device")
+        Dim scanner = Path.Combine(device, "Testscanner")
         Directory.CreateDirectory(app)
         Directory.CreateDirectory(home)
         Directory.CreateDirectory(scanner)
@@ -25,7 +25,7 @@ Public Class HandOffTest
         Dim archive = Path.Combine(app, "Dokumente")
 
         ' A first start scans through WIA: the first page of the first scanner.
-        Dim paths = RunJob42(app, home, Path.GetDirectoryName(scanner))
+        Dim paths = RunJob42(app, home, device)
         Assert.Single(paths)
         Assert.Equal(archive, Path.GetDirectoryName(paths(0)))
         Assert.Matches("^\d{8}_\d{6}\.jpg$", Path.GetFileName(paths(0)))
@@ -38,7 +38,7 @@ Public Class HandOffTest
         Assert.Contains("<value>WIA</value>", settings)
         File.WriteAllText(userConfig, settings.Replace("<value>WIA</value>", "<value>TWAIN</value>"))
 
-        paths = RunJob42(app, home, Path.GetDirectoryName(scanner))
+        paths = RunJob42(app, home, device)
         Assert.Equal(2, paths.Length)
         Assert.All(paths, Sub(p) Assert.Equal(archive, Path.GetDirectoryName(p)))
         Assert.Equal({"Seite 1", "Seite 2"}, paths.Select(Function(p) File.ReadAllText(p)))
