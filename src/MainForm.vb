@@ -43,7 +43,8 @@ Public Class MainForm
                 End If
 
 
-                Dim PayloadString = String.Join(Environment.NewLine, Pfade)
+                ' Where the archive folder is missing, the scan gives Nothing and the file is written empty.
+                Dim PayloadString = If(Pfade Is Nothing, "", String.Join(Environment.NewLine, Pfade))
                 ' For the argument "job42" the result file is "job42.txt" in the startup folder.
                 ' Any old file is deleted first, then one archive path per line is written as
                 ' UTF-8.
