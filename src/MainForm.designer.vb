@@ -30,8 +30,8 @@ Partial Class MainForm
         Me.rbTWAIN = New System.Windows.Forms.RadioButton()
         Me.rbWIA = New System.Windows.Forms.RadioButton()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.Button3 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.bTestscan = New System.Windows.Forms.Button()
+        Me.bPfadWaehlen = New System.Windows.Forms.Button()
         Me.bScannerWaehlen = New System.Windows.Forms.Button()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -96,25 +96,25 @@ Partial Class MainForm
         Me.Label3.TabIndex = 7
         Me.Label3.Text = "Scannen über:"
         '
-        'Button3
+        'bTestscan
         '
-        Me.Button3.Image = Global.BriroVel.My.Resources.Resources.scanner
-        Me.Button3.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button3.Location = New System.Drawing.Point(13, 293)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(248, 23)
-        Me.Button3.TabIndex = 8
-        Me.Button3.Text = "Testscan"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.bTestscan.Image = Global.BriroVel.My.Resources.Resources.scanner
+        Me.bTestscan.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.bTestscan.Location = New System.Drawing.Point(13, 293)
+        Me.bTestscan.Name = "bTestscan"
+        Me.bTestscan.Size = New System.Drawing.Size(248, 23)
+        Me.bTestscan.TabIndex = 8
+        Me.bTestscan.Text = "Testscan"
+        Me.bTestscan.UseVisualStyleBackColor = True
         '
-        'Button2
+        'bPfadWaehlen
         '
-        Me.Button2.Image = Global.BriroVel.My.Resources.Resources.folder_open_find
-        Me.Button2.Location = New System.Drawing.Point(227, 220)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(32, 24)
-        Me.Button2.TabIndex = 3
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.bPfadWaehlen.Image = Global.BriroVel.My.Resources.Resources.folder_open_find
+        Me.bPfadWaehlen.Location = New System.Drawing.Point(227, 220)
+        Me.bPfadWaehlen.Name = "bPfadWaehlen"
+        Me.bPfadWaehlen.Size = New System.Drawing.Size(32, 24)
+        Me.bPfadWaehlen.TabIndex = 3
+        Me.bPfadWaehlen.UseVisualStyleBackColor = True
         '
         'bScannerWaehlen
         '
@@ -183,12 +183,12 @@ Partial Class MainForm
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.bTestscan)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.rbWIA)
         Me.Controls.Add(Me.rbTWAIN)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.bPfadWaehlen)
         Me.Controls.Add(Me.tbPfad)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.bScannerWaehlen)
@@ -207,13 +207,13 @@ Partial Class MainForm
     Friend WithEvents bScannerWaehlen As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents tbPfad As System.Windows.Forms.TextBox
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents bPfadWaehlen As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents fbd As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents rbTWAIN As System.Windows.Forms.RadioButton
     Friend WithEvents rbWIA As System.Windows.Forms.RadioButton
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents bTestscan As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label

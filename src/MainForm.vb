@@ -144,7 +144,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub Button2_Click_1(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+    Private Sub bPfadWaehlen_Click(sender As System.Object, e As System.EventArgs) Handles bPfadWaehlen.Click
         If fbd.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim s As String = fbd.SelectedPath
             AppconfigHelper.WriteConfigValue("Archivpfad", s)
@@ -162,7 +162,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
+    Private Sub bTestscan_Click(sender As System.Object, e As System.EventArgs) Handles bTestscan.Click
         If rbTWAIN.Checked = True Then
             Dim Pfade = ScannenTWAIN()
             If Pfade IsNot Nothing Then MessageBox.Show(String.Join(Environment.NewLine, Pfade))
