@@ -11,7 +11,7 @@ Public Class MainForm
         Public Geraet As Integer
     End Structure
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             ' Setting Checked raises rbTWAIN_CheckedChanged, which sets the chooser button and
             ' writes the same value back to ScannenUeber.
@@ -116,7 +116,7 @@ Public Class MainForm
         Return {Pfad}
     End Function
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles bScannerWaehlen.Click
+    Private Sub bScannerWaehlen_Click(sender As System.Object, e As System.EventArgs) Handles bScannerWaehlen.Click
         Call ScannerWaehlen()
     End Sub
 
