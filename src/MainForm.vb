@@ -33,7 +33,7 @@ Public Class MainForm
 
             ' Index 0 of GetCommandLineArgs is the executable path, so a length above 1 means a
             ' caller passed an argument. Args(1) names the hand-off file.
-            Dim Args As String() = Environment.GetCommandLineArgs().ToArray()
+            Dim Args As String() = Environment.GetCommandLineArgs()
             If Args.Length > 1 Then
                 Dim Pfade() As String
                 If rbTWAIN.Checked = True Then
