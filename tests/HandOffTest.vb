@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' Job 6: `BriroVel.exe job42` scans through the stored interface and writes job42.txt; on its way
+' `BriroVel.exe job42` scans through the stored interface and writes job42.txt; on its way
 ' it runs the first start (Dokumente as Archivpfad) and, under TWAIN, the choice of the scanner.
 Public Class HandOffTest
 
