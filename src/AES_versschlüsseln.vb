@@ -57,7 +57,6 @@ Public Class AES_versschlüsseln
 
             'Komplex entstandenen Initialisierungsvektor erzeugen (entspricht Salt in Blowfish)
             Dim myIVSize As Integer = 16
-            Const myKeySize As Integer = 16
 
             'Komplexen Hash mit MD5 für den Key erstellen 
             Dim myMD5 As New MD5CryptoServiceProvider
@@ -67,7 +66,7 @@ Public Class AES_versschlüsseln
             'Initialisierungsvektor aus eingegebenem Text erzeugen (Array wird in diesem Beispiel mit 0 initialisiert)
             Dim myBytes As Byte() = Convert.FromBase64String(text)
             Dim myStream As New MemoryStream(myBytes)
-            Dim myIV(myKeySize - 1) As Byte
+            Dim myIV(myIVSize - 1) As Byte
 
             'Initialisierungsvektor aus dem Array "myText" extrahieren (Die IV-Daten stehen am Anfang von myText)
             myStream.Read(myIV, 0, myIVSize)
