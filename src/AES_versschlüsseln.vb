@@ -68,7 +68,7 @@ Public Class AES_versschlüsseln
             Dim myStream As New MemoryStream(myBytes)
             Dim myIV(myIVSize - 1) As Byte
 
-            'Initialisierungsvektor aus dem Array "myText" extrahieren (Die IV-Daten stehen am Anfang von myText)
+            'Initialisierungsvektor aus dem Array "myBytes" extrahieren (Die IV-Daten stehen am Anfang von myBytes)
             myStream.Read(myIV, 0, myIVSize)
 
             'In die AES-Instanz übertragen
